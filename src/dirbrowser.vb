@@ -1,0 +1,40 @@
+Imports System.Windows.Forms.Design
+''' <summary>
+''' Wraps the designer folder browser as a plain folder picker that starts at My Computer.
+''' </summary>
+Public Class dirbrowser
+    Inherits FolderNameEditor
+
+    Private strDescription As String = "Choose a Directory..."
+    Private strReturnPath As String = ""
+    Private objBrowser As FolderNameEditor.FolderBrowser = New FolderNameEditor.FolderBrowser
+
+    Public WriteOnly Property Description() As Object
+        Set(ByVal Value As Object)
+            strDescription = CStr(Value)
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Empty when the last dialog was cancelled or has not been shown.
+    ''' </summary>
+    Public ReadOnly Property ReturnPath() As String
+        Get
+            Return strReturnPath
+        End Get
+    End Property
+
+    Public Function ShowDialog() As DialogResult
+        ' Description and start folder are set before every show, so a Description changed between
+        ' calls takes effect.
+        objBrowser.Description = strDescription
+        objBrowser.StartLocation = FolderNameEditor.FolderBrowserFolder.MyComputer
+        Dim result As DialogResult = objBrowser.ShowDialog()
+        If result = DialogResult.OK Then
+            strReturnPath = objBrowser.DirectoryPath
+        Else
+            strReturnPath = ""
+        End If
+        Return result
+    End Function
+End Class

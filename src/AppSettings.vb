@@ -17,7 +17,7 @@ Module AppSettings
     Public _passCount As Integer
     Public LogForm As frmlog
 
-    Private nLoop As Integer
+    Public nLoop As Integer
 
     Public _dirPaths() As String
 
@@ -66,6 +66,8 @@ Module AppSettings
         Dim fsize As Object = FileLen(nameofile)
         Dim s As String
         Dim i As Integer
+        'An empty file holds nothing to overwrite
+        If fsize = 0 Then Return "Ready"
         ' Blocks are the file size capped at 256 characters; for example, 1000 bytes gives
         ' 256-character blocks and Ceiling(1000 / 256) = 4 writes, covering 1024 characters.
         If fsize < 256 Then

@@ -21,6 +21,11 @@ Public Class frmlog
         Me.Visible = False
     End Sub
 
+    'Clicking the list hides the log, as closing it does
+    Private Sub ListBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Me.Visible = False
+    End Sub
+
     Private Sub frmlog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub

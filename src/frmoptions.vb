@@ -1,12 +1,12 @@
 Public Class frmoptions
     Inherits System.Windows.Forms.Form
     Private Sub CmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdOk.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     ''' <summary>
     ''' Each box writes straight to AppSettings as it changes, so there is no cancel step; OK only
-    ''' disposes the form.
+    ''' closes the form.
     ''' </summary>
     Private Sub ChkBtns_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkBtns.CheckedChanged
         If ChkBtns.Checked = True Then

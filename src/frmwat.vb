@@ -28,6 +28,58 @@ Partial Public Class frmwat
         m_selfiles = FileDialog.FileNames
     End Sub
 
+    'Deletes the files the user picks
+    Private Sub delfile()
+        If FileDialog.ShowDialog() = DialogResult.OK Then
+            For Each strfile As String In m_selfiles
+                FileDelete(strfile)
+            Next
+        End If
+    End Sub
+
+    'Asks before an item is deleted when ConfirmDelete is on
+    Private Function confirmed(ByVal item As String) As Boolean
+        Return Not ConfirmDelete OrElse MsgBox("Delete " & item & "?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Without A Trace") = MsgBoxResult.Yes
+    End Function
+
+    'Lists a deleted item in the log window when LogScreen is on
+    Private Sub logitem(ByVal item As String)
+        If LogScreen Then
+            If LogForm Is Nothing Then LogForm = New frmlog
+            LogForm.ListBox1.Items.Add(item)
+            LogForm.Show()
+        End If
+    End Sub
+
+    'Wipes a file, puts its times back and removes it; a folder's files are not asked for one by one
+    Public Sub FileDelete(ByVal strfile As String, Optional ByVal ask As Boolean = True)
+        If ask AndAlso Not confirmed(strfile) Then Exit Sub
+        SaveFileTimes(strfile)
+        StatusBar.Text = WipeFile(strfile, ProgressBar, StatusBar)
+        RestoreFileTimes(strfile)
+        IO.File.Delete(strfile)
+        logitem(strfile)
+    End Sub
+
+    'Deletes every file in a folder and its subfolders, then the folders, deepest first
+    Public Sub FileSystemDelete(ByVal strdir As String)
+        Dim k As Integer
+        If Not confirmed(strdir) Then Exit Sub
+        ReDim _dirPaths(IO.Directory.GetDirectories(strdir, "*", IO.SearchOption.AllDirectories).Length)
+        _dirPaths(0) = strdir
+        nLoop = 1
+        CollectSubdirectories(strdir)
+        For k = 0 To nLoop - 1
+            For Each strfile As String In IO.Directory.GetFiles(_dirPaths(k))
+                FileDelete(strfile, False)
+            Next
+        Next
+        For k = nLoop - 1 To 0 Step -1
+            IO.Directory.Delete(_dirPaths(k))
+            logitem(_dirPaths(k))
+        Next
+    End Sub
+
     'Function for getting the directory name from a user using a special control
     Private Sub delfolder()
         Dim dirb As New dirbrowser
@@ -102,6 +154,7 @@ Partial Public Class frmwat
         ' Exits after any command-line run, including the usage message, so the window never stays
         ' open in this mode.
         Application.Exit()
+        End
     End Sub
 
     'Reads in the registry settings on load
@@ -212,6 +265,11 @@ Partial Public Class frmwat
         ' The help file is expected in the same folder as the executable.
         helpfile = Application.StartupPath + "\wat.chm"
         Process.Start(helpfile)
+    End Sub
+
+    'Saves the settings when the window is closed, as File > Exit does
+    Private Sub frmwat_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        SaveSettings()
     End Sub
 
     Private Sub OptionsGroupBox_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionsGroupBox.Enter

@@ -1,0 +1,106 @@
+Imports System.Linq
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' What the tests share: a registry and folders of their own, clicks on controls of a window that is
+''' never shown (showing frmwat here would hand the test host's own arguments to cmdline), answers to
+''' the program's dialogs, and runs of wat4.exe as a user starts it.
+''' </summary>
+Friend Module Helpers
+    Sub New()
+        Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", NewFolder())
+    End Sub
+
+    Function NewFolder() As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "wat4-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Return folder
+    End Function
+
+    Function NewFile(ByVal folder As String, ByVal name As String, ByVal size As Integer) As String
+        Dim file As String = Path.Combine(folder, name)
+        IO.File.WriteAllBytes(file, New Byte(size - 1) {})
+        Return file
+    End Function
+
+    'Takes the settings key away, as before a first run
+    Sub NoSettings()
+        Registry.LocalMachine.DeleteSubKeyTree("Software\wat", False)
+    End Sub
+
+    'Puts the settings in the registry as a user's earlier run would have left them
+    Sub Settings(ByVal showButtons As Boolean, ByVal showLog As Boolean, ByVal confirm As Boolean)
+        CreateSettingsKey()
+        ScreenSize = showButtons
+        LogScreen = showLog
+        ConfirmDelete = confirm
+        SaveSettings()
+    End Sub
+
+    Private Class Clicker
+        Inherits Control
+        Sub Press(ByVal target As Control)
+            InvokeOnClick(target, EventArgs.Empty)
+        End Sub
+    End Class
+
+    Sub Press(ByVal target As Control)
+        Call New Clicker().Press(target)
+    End Sub
+
+    ''' <summary>
+    ''' Runs action while a timer hands each modal dialog that opens to answer once; returns the
+    ''' caption and text of each.
+    ''' </summary>
+    Function Answering(ByVal answer As Action(Of Form), ByVal action As Action) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim answered As New HashSet(Of Form)
+        Dim textField = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim ticker As New Timer With {.Interval = 100}
+        AddHandler ticker.Tick, Sub()
+                                    For Each dialog As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                        If dialog.Modal AndAlso answered.Add(dialog) Then
+                                            Dim text = dialog.GetType().GetField("msgbox_text", textField)
+                                            seen.Add(dialog.Text & ": " & If(text Is Nothing, "", text.GetValue(dialog)))
+                                            answer(dialog)
+                                        End If
+                                    Next
+                                End Sub
+        ticker.Start()
+        Try
+            action()
+        Finally
+            ticker.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    Function Answering(ByVal result As DialogResult, ByVal action As Action) As List(Of String)
+        Return Answering(Sub(dialog) dialog.DialogResult = result, action)
+    End Function
+
+    'Answers an open-file dialog as a user who types the names and clicks Open
+    Function Picking(ByVal ParamArray files() As String) As Action(Of Form)
+        Return Sub(dialog)
+                   dialog.Controls.OfType(Of ComboBox).First(Function(box) box.DropDownStyle = ComboBoxStyle.DropDown).Text = String.Join(" ", files.Select(Function(file) """" & file & """"))
+                   Press(dialog.Controls.OfType(Of Button).First(Function(button) button.Text = "Open"))
+               End Sub
+    End Function
+
+    ''' <summary>
+    ''' Starts wat4.exe under mono with these arguments; where keys are given, types them into its
+    ''' window (xdotool) each second until it exits. Returns the exit code.
+    ''' </summary>
+    Function RunProgram(ByVal arguments As String, Optional ByVal keys As String = Nothing) As Integer
+        Dim program = Process.Start(New ProcessStartInfo("mono", """" & GetType(frmwat).Assembly.Location & """ " & arguments) With {.UseShellExecute = False})
+        For waited = 1 To 60
+            If program.WaitForExit(1000) Then Return program.ExitCode
+            If keys IsNot Nothing Then
+                Process.Start(New ProcessStartInfo("xdotool", "search --onlyvisible --name ""^Without A Trace$"" windowfocus --sync key " & keys) With {.UseShellExecute = False}).WaitForExit(10000)
+            End If
+        Next
+        program.Kill()
+        Throw New TimeoutException("wat4.exe " & arguments & " did not exit")
+    End Function
+End Module

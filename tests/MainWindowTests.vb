@@ -1,0 +1,121 @@
+Imports System.Linq
+
+''' <summary>
+''' One test a job, through frmwat's own buttons, menu items and handlers.
+''' </summary>
+Public Class MainWindowTests
+    <Fact>
+    Public Sub StartReadsDefaultsOnFirstRunAndExitSavesThem()
+        NoSettings()
+        Assert.Equal(0, RunProgram("", "alt+f x"))
+        LoadSettings()
+        Assert.True(ScreenSize And LogScreen And ConfirmDelete)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteButtonWipesAndRemovesThePickedFilesOnly()
+        Settings(True, False, False)
+        Dim folder = NewFolder()
+        Dim full = NewFile(folder, "full.bin", 1000), empty = NewFile(folder, "empty.txt", 0), kept = NewFile(folder, "kept.txt", 10)
+        Dim window As New frmwat
+        Answering(DialogResult.Cancel, Sub() Press(window.DeleteButton))
+        Assert.True(File.Exists(full))
+        Answering(Picking(full, empty), Sub() Press(window.DeleteButton))
+        Assert.Equal({kept}, Directory.GetFiles(folder))
+        Assert.Equal("Ready", window.StatusBar.Text)
+    End Sub
+
+    <Fact>
+    Public Sub FileSystemDeleteRemovesTheWholeTree()
+        Settings(True, False, False)
+        Dim folder = NewFolder()
+        Directory.CreateDirectory(Path.Combine(folder, "a", "b"))
+        NewFile(folder, "top.txt", 5)
+        NewFile(Path.Combine(folder, "a", "b"), "deep.txt", 300)
+        Call New frmwat().FileSystemDelete(folder)
+        Assert.False(Directory.Exists(folder))
+    End Sub
+
+    <Fact>
+    Public Sub CommandLineDeletesFilesAndFoldersAndShowsUsageOtherwise()
+        Settings(True, False, False)
+        Dim folder = NewFolder(), tree = NewFolder()
+        Dim one = NewFile(folder, "one", 10), two = NewFile(folder, "two", 0)
+        NewFile(tree, "three", 600)
+        Assert.Equal(0, RunProgram("-f " & one & " " & two))
+        Assert.Equal(0, RunProgram("-d " & tree))
+        Assert.Empty(Directory.GetFiles(folder))
+        Assert.False(Directory.Exists(tree))
+        Dim other = NewFile(folder, "other", 10)
+        Assert.Equal(0, RunProgram("-x " & other, "Return"))
+        Assert.True(File.Exists(other))
+    End Sub
+
+    <Fact>
+    Public Sub OptionsDialogChoicesGoToTheSettingsAndTheLayout()
+        Settings(True, True, True)
+        Dim window As New frmwat
+        Answering(Sub(dialog)
+                      Dim options = DirectCast(dialog, frmoptions)
+                      options.ChkBtns.Checked = False
+                      options.ChkConfirm.Checked = False
+                      Press(options.CmdOk)
+                  End Sub, Sub() Press(window.OptionsButton))
+        Assert.False(ScreenSize Or ConfirmDelete)
+        Assert.True(LogScreen)
+        Assert.Equal(8, window.OptionsGroupBox.Top)
+        Assert.False(window.ShowButtonMenuItem.Checked)
+    End Sub
+
+    <Fact>
+    Public Sub ShowButtonsMenuItemHidesAndShowsTheButtons()
+        Dim window As New frmwat
+        window.ShowButtonMenuItem.PerformClick()
+        Assert.Equal({8, 144}, {window.OptionsGroupBox.Top, window.Height})
+        Assert.False(ScreenSize Or window.ShowButtonMenuItem.Checked)
+        window.ShowButtonMenuItem.PerformClick()
+        Assert.Equal({64, 192}, {window.OptionsGroupBox.Top, window.Height})
+        Assert.True(ScreenSize And window.ShowButtonMenuItem.Checked)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingTheWindowSavesTheSettings()
+        Settings(True, True, True)
+        Dim window As New frmwat
+        Dim created = window.Handle
+        ConfirmDelete = False
+        window.Close()
+        ConfirmDelete = True
+        LoadSettings()
+        Assert.False(ConfirmDelete)
+    End Sub
+
+    <Fact>
+    Public Sub LogListsDeletedItemsAndHidesOnClickKeepingThem()
+        Settings(True, True, False)
+        Dim folder = NewFolder()
+        Dim file = NewFile(folder, "logged.txt", 10)
+        Dim window As New frmwat
+        window.FileDelete(file)
+        window.FileSystemDelete(folder)
+        Assert.Equal({file, folder}, LogForm.ListBox1.Items.Cast(Of String).ToArray().Skip(LogForm.ListBox1.Items.Count - 2))
+        Assert.True(LogForm.Visible)
+        Press(LogForm.ListBox1)
+        Assert.False(LogForm.Visible)
+        Assert.Contains(file, LogForm.ListBox1.Items.Cast(Of String))
+    End Sub
+
+    <Fact>
+    Public Sub ConfirmationAsksOncePerFileOrFolderAndNoKeepsIt()
+        Settings(True, False, True)
+        Dim folder = NewFolder()
+        Dim asked = NewFile(folder, "asked.txt", 10)
+        NewFile(folder, "inside.txt", 10)
+        Dim window As New frmwat
+        Assert.Single(Answering(DialogResult.No, Sub() window.FileDelete(asked)))
+        Assert.Single(Answering(DialogResult.No, Sub() window.FileSystemDelete(folder)))
+        Assert.True(File.Exists(asked))
+        Assert.Single(Answering(DialogResult.Yes, Sub() window.FileSystemDelete(folder)))
+        Assert.False(Directory.Exists(folder))
+    End Sub
+End Class

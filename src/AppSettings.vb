@@ -101,6 +101,15 @@ Module AppSettings
         WipeFile = "Ready"
     End Function
 
+    'Opens a link or a document; where Process.Start can't (Mono on Linux), xdg-open is handed it
+    Public Sub OpenTarget(ByVal target As String)
+        Try
+            Process.Start(target)
+        Catch ex As System.ComponentModel.Win32Exception
+            Process.Start(New ProcessStartInfo("xdg-open", """" & target & """") With {.UseShellExecute = False})
+        End Try
+    End Sub
+
     Public Sub CreateSettingsKey()
         'Writes initial values in registry on first run
         Dim regkey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE", True)

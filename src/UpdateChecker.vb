@@ -66,9 +66,9 @@ Friend Class UpdateChecker
                 If Response = MsgBoxResult.Yes Then
 
                     srch = Split(ServWeb, " = ")
-                    ' Only http or https links from the file are passed to Process.Start.
+                    ' Only http or https links from the file are opened.
                     If srch(1).StartsWith("http://", StringComparison.OrdinalIgnoreCase) OrElse srch(1).StartsWith("https://", StringComparison.OrdinalIgnoreCase) Then
-                        System.Diagnostics.Process.Start(srch(1))
+                        OpenTarget(srch(1))
                     End If
                 End If
             Else

@@ -1,13 +1,13 @@
 Imports System.Windows.Forms.Design
 ''' <summary>
-''' Wraps the designer folder browser as a plain folder picker that starts at My Computer.
+''' Wraps the folder browser dialog as a plain folder picker that starts at My Computer.
 ''' </summary>
 Public Class dirbrowser
     Inherits FolderNameEditor
 
     Private strDescription As String = "Choose a Directory..."
     Private strReturnPath As String = ""
-    Private objBrowser As FolderNameEditor.FolderBrowser = New FolderNameEditor.FolderBrowser
+    Private objBrowser As FolderBrowserDialog = New FolderBrowserDialog
 
     Public WriteOnly Property Description() As Object
         Set(ByVal Value As Object)
@@ -28,10 +28,10 @@ Public Class dirbrowser
         ' Description and start folder are set before every show, so a Description changed between
         ' calls takes effect.
         objBrowser.Description = strDescription
-        objBrowser.StartLocation = FolderNameEditor.FolderBrowserFolder.MyComputer
+        objBrowser.RootFolder = Environment.SpecialFolder.MyComputer
         Dim result As DialogResult = objBrowser.ShowDialog()
         If result = DialogResult.OK Then
-            strReturnPath = objBrowser.DirectoryPath
+            strReturnPath = objBrowser.SelectedPath
         Else
             strReturnPath = ""
         End If

@@ -18,10 +18,10 @@ Public Class frmabout
     ''' The shell opens the default mail handler, with the subject filled in from the mailto query.
     ''' </summary>
     Private Sub LblEmailLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LblEmailLink.LinkClicked
-        System.Diagnostics.Process.Start("mailto:info@vendor.example?subject=Without A Trace 4")
+        OpenTarget("mailto:info@vendor.example?subject=Without A Trace 4")
     End Sub
     Private Sub LblWebLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LblWebLink.LinkClicked
-        System.Diagnostics.Process.Start("http://www.vendor.example")
+        OpenTarget("http://www.vendor.example")
     End Sub
     Private Sub LinkLabel1_LinkClicked(ByVal sender As Object, ByVal e As System.EventArgs)
         System.Diagnostics.Process.Start("http://www.freedb.org")

@@ -229,7 +229,7 @@ Partial Public Class frmwat
     End Sub
 
     Private Sub WebMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WebMenuItem.Click
-        Process.Start("http://www.softwarehouse.example")
+        OpenTarget("http://www.softwarehouse.example")
     End Sub
 
     Private Sub AboutMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutMenuItem.Click
@@ -263,8 +263,8 @@ Partial Public Class frmwat
         Dim helpfile As String
 
         ' The help file is expected in the same folder as the executable.
-        helpfile = Application.StartupPath + "\wat.chm"
-        Process.Start(helpfile)
+        helpfile = IO.Path.Combine(Application.StartupPath, "wat.chm")
+        OpenTarget(helpfile)
     End Sub
 
     'Saves the settings when the window is closed, as File > Exit does

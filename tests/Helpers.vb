@@ -88,12 +88,52 @@ Friend Module Helpers
                End Sub
     End Function
 
+    'Answers the folder picker as a user who opens each folder down to this one and clicks OK
+    Function PickingFolder(ByVal folder As String) As Action(Of Form)
+        Return Sub(dialog)
+                   Dim tree = dialog.Controls.OfType(Of TreeView).First()
+                   Dim node = tree.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(drive) CStr(drive.Tag) = "/")
+                   For Each name In folder.Split({"/"c}, StringSplitOptions.RemoveEmptyEntries)
+                       node.Expand()
+                       node = node.Nodes.Cast(Of TreeNode).First(Function(child) child.Text = name)
+                   Next
+                   tree.SelectedNode = node
+                   Press(dialog.Controls.OfType(Of Button).First(Function(button) button.Text = "OK"))
+               End Sub
+    End Function
+
+    'Clicks a link label's link, as the mouse does
+    Sub ClickLink(ByVal label As LinkLabel)
+        GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(label, {New LinkLabelLinkClickedEventArgs(label.Links(0))})
+    End Sub
+
+    ''' <summary>
+    ''' Runs action with a recording xdg-open first on PATH; returns what it was handed.
+    ''' </summary>
+    Function Opened(ByVal action As Action) As String
+        Dim folder = NewFolder(), record = Path.Combine(NewFolder(), "record")
+        IO.File.WriteAllText(Path.Combine(folder, "xdg-open"), "#!/bin/sh" & vbLf & "printf '%s' ""$*"" > " & record & ".tmp && mv " & record & ".tmp " & record & vbLf)
+        Process.Start("chmod", "+x " & Path.Combine(folder, "xdg-open")).WaitForExit()
+        Dim searched = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", folder & ":" & searched)
+        Try
+            action()
+        Finally
+            Environment.SetEnvironmentVariable("PATH", searched)
+        End Try
+        For waited = 1 To 100
+            If IO.File.Exists(record) Then Return IO.File.ReadAllText(record)
+            Threading.Thread.Sleep(100)
+        Next
+        Return Nothing
+    End Function
+
     ''' <summary>
     ''' Starts wat4.exe under mono with these arguments; where keys are given, types them into its
     ''' window (xdotool) each second until it exits. Returns the exit code.
     ''' </summary>
     Function RunProgram(ByVal arguments As String, Optional ByVal keys As String = Nothing) As Integer
-        Dim program = Process.Start(New ProcessStartInfo("mono", """" & GetType(frmwat).Assembly.Location & """ " & arguments) With {.UseShellExecute = False})
+        Dim program = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "wat4.exe") & """ " & arguments) With {.UseShellExecute = False})
         For waited = 1 To 60
             If program.WaitForExit(1000) Then Return program.ExitCode
             If keys IsNot Nothing Then

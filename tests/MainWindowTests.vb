@@ -118,4 +118,35 @@ Public Class MainWindowTests
         Assert.Single(Answering(DialogResult.Yes, Sub() window.FileSystemDelete(folder)))
         Assert.False(Directory.Exists(folder))
     End Sub
+
+    <Fact>
+    Public Sub DirectoryButtonDeletesThePickedFolder()
+        Settings(True, False, False)
+        Dim folder = NewFolder()
+        Directory.CreateDirectory(Path.Combine(folder, "sub"))
+        NewFile(Path.Combine(folder, "sub"), "inside.txt", 100)
+        Answering(PickingFolder(folder), Sub() Press(New frmwat().DirectoryButton))
+        Assert.False(Directory.Exists(folder))
+    End Sub
+
+    <Fact>
+    Public Sub HelpIndexOpensTheHelpFileBesideTheProgram()
+        Dim helpfile = Opened(Sub() RunProgram("", "alt+h i alt+f x"))
+        Assert.Equal("wat.chm", Path.GetFileName(helpfile))
+        Assert.True(File.Exists(helpfile), helpfile)
+    End Sub
+
+    <Fact>
+    Public Sub HelpWebOpensTheSite()
+        Assert.Equal("http://www.softwarehouse.example", Opened(Sub() Call New frmwat().WebMenuItem.PerformClick()))
+    End Sub
+
+    <Fact>
+    Public Sub AboutBoxOpensItsLinksAndClosesOnThePicture()
+        Dim about As New frmabout
+        Assert.Equal("mailto:info@vendor.example?subject=Without A Trace 4", Opened(Sub() ClickLink(about.LblEmailLink)))
+        Assert.Equal("http://www.vendor.example", Opened(Sub() ClickLink(about.LblWebLink)))
+        Press(about.PicAbout)
+        Assert.True(about.IsDisposed)
+    End Sub
 End Class

@@ -128,16 +128,26 @@ Friend Module Helpers
         Return Nothing
     End Function
 
+    'A port on this machine that nothing listens on
+    Function FreePort() As Integer
+        Dim listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        listener.Start()
+        FreePort = DirectCast(listener.LocalEndpoint, Net.IPEndPoint).Port
+        listener.Stop()
+    End Function
+
     ''' <summary>
     ''' Starts wat4.exe under mono with these arguments; where keys are given, types them into its
-    ''' window (xdotool) each second until it exits. Returns the exit code.
+    ''' window (xdotool: a click on its margin, then the keys) each second until it exits. Returns the
+    ''' exit code.
     ''' </summary>
     Function RunProgram(ByVal arguments As String, Optional ByVal keys As String = Nothing) As Integer
         Dim program = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "wat4.exe") & """ " & arguments) With {.UseShellExecute = False})
         For waited = 1 To 60
             If program.WaitForExit(1000) Then Return program.ExitCode
             If keys IsNot Nothing Then
-                Process.Start(New ProcessStartInfo("xdotool", "search --onlyvisible --name ""^Without A Trace$"" windowfocus --sync key " & keys) With {.UseShellExecute = False}).WaitForExit(10000)
+                Dim typist = Process.Start(New ProcessStartInfo("xdotool", "search --onlyvisible --name ""^Without A Trace$"" mousemove --window %1 4 60 click 1 sleep 0.3 key --delay 300 " & keys) With {.UseShellExecute = False})
+                If Not typist.WaitForExit(10000) Then typist.Kill()
             End If
         Next
         program.Kill()

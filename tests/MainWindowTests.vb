@@ -149,4 +149,49 @@ Public Class MainWindowTests
         Press(about.PicAbout)
         Assert.True(about.IsDisposed)
     End Sub
+
+    <Fact>
+    Public Sub RecycleButtonEmptiesTheTrash()
+        Dim data = NewFolder()
+        Dim trashed = Path.Combine(data, "Trash", "files", "folder")
+        Directory.CreateDirectory(Path.Combine(data, "Trash", "info"))
+        Directory.CreateDirectory(trashed)
+        NewFile(trashed, "inside.txt", 10)
+        NewFile(Path.Combine(data, "Trash", "info"), "folder.trashinfo", 10)
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", data)
+        Assert.Equal({"Success: Emptied Recycle Bin"}, Answering(DialogResult.OK, Sub() Press(New frmwat().RecycleButton)))
+        Assert.Empty(Directory.GetFileSystemEntries(Path.Combine(data, "Trash", "files")))
+        Assert.Empty(Directory.GetFileSystemEntries(Path.Combine(data, "Trash", "info")))
+    End Sub
+
+    <Fact>
+    Public Sub UpdateOffersANewerVersionOnlyAndSaysWhenTheFileCantBeHad()
+        Dim site = NewFolder(), port = FreePort()
+        Directory.CreateDirectory(Path.Combine(site, "software"))
+        Dim versionFile = Path.Combine(site, "software", "watver.txt")
+        Environment.SetEnvironmentVariable("http_proxy", "http://127.0.0.1:" & port)
+        Dim server = Process.Start(New ProcessStartInfo("python3", "updateserver.py " & site & " " & port) With {.UseShellExecute = False})
+        Dim window As New frmwat, seen As List(Of String) = Nothing
+        Try
+            For waited = 1 To 100
+                Try
+                    Call New Net.Sockets.TcpClient("127.0.0.1", port).Close()
+                    Exit For
+                Catch ex As Net.Sockets.SocketException
+                    Threading.Thread.Sleep(100)
+                End Try
+            Next
+            File.WriteAllText(versionFile, "ver = 4.1.0" & vbLf & "web = http://www.softwarehouse.example/new" & vbLf)
+            Dim handed = Opened(Sub() seen = Answering(DialogResult.Yes, Sub() window.UpdateMenuItem.PerformClick()))
+            Assert.Equal({"Update: Update Available. Go to website?"}, seen)
+            Assert.Equal("http://www.softwarehouse.example/new", handed)
+            File.WriteAllText(versionFile, "ver = 4.0.0" & vbLf & "web = http://www.softwarehouse.example/new" & vbLf)
+            Assert.Equal({"Update: No Update Available"}, Answering(DialogResult.OK, Sub() window.UpdateMenuItem.PerformClick()))
+        Finally
+            server.Kill()
+            server.WaitForExit()
+        End Try
+        Assert.Equal({"Error: Could Not Retrieve Update File"}, Answering(DialogResult.OK, Sub() window.UpdateMenuItem.PerformClick()))
+        Assert.Equal("Ready", window.StatusBar.Text)
+    End Sub
 End Class

@@ -26,17 +26,6 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub FileSystemDeleteRemovesTheWholeTree()
-        Settings(True, False, False)
-        Dim folder = NewFolder()
-        Directory.CreateDirectory(Path.Combine(folder, "a", "b"))
-        NewFile(folder, "top.txt", 5)
-        NewFile(Path.Combine(folder, "a", "b"), "deep.txt", 300)
-        Call New frmwat().FileSystemDelete(folder)
-        Assert.False(Directory.Exists(folder))
-    End Sub
-
-    <Fact>
     Public Sub CommandLineDeletesFilesAndFoldersAndShowsUsageOtherwise()
         Settings(True, False, False)
         Dim folder = NewFolder(), tree = NewFolder()
@@ -82,6 +71,7 @@ Public Class MainWindowTests
     Public Sub ClosingTheWindowSavesTheSettings()
         Settings(True, True, True)
         Dim window As New frmwat
+        'With its handle made, Close raises Closing as it does for a shown window
         Dim created = window.Handle
         ConfirmDelete = False
         window.Close()
@@ -123,8 +113,9 @@ Public Class MainWindowTests
     Public Sub DirectoryButtonDeletesThePickedFolder()
         Settings(True, False, False)
         Dim folder = NewFolder()
-        Directory.CreateDirectory(Path.Combine(folder, "sub"))
-        NewFile(Path.Combine(folder, "sub"), "inside.txt", 100)
+        Directory.CreateDirectory(Path.Combine(folder, "a", "b"))
+        NewFile(folder, "top.txt", 5)
+        NewFile(Path.Combine(folder, "a", "b"), "deep.txt", 300)
         Answering(PickingFolder(folder), Sub() Press(New frmwat().DirectoryButton))
         Assert.False(Directory.Exists(folder))
     End Sub

@@ -90,13 +90,16 @@ Module AppSettings
         'Remove read-only attribute so we can write to the file
         File.SetAttributes(nameofile, FileAttributes.Normal)
         'Open the file to use the file handle to alter its contents
-        FileOpen(1, nameofile, OpenMode.Output, , )
-        For v = 1 To fsize
-            Print(wiper, s)
-            frm.Value = v
-        Next
-        'Give back the file handle
-        FileClose()
+        FileOpen(wiper, nameofile, OpenMode.Output, , )
+        Try
+            For v = 1 To fsize
+                Print(wiper, s)
+                frm.Value = v
+            Next
+        Finally
+            'Give back the file handle
+            FileClose(wiper)
+        End Try
         frm.Value = 0
         WipeFile = "Ready"
     End Function
@@ -111,10 +114,14 @@ Module AppSettings
     End Sub
 
     Public Sub CreateSettingsKey()
-        'Writes initial values in registry on first run
-        Dim regkey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE", True)
-        regkey.CreateSubKey("wat")
-        regkey.Close()
+        'Writes initial values in registry on first run; a user without rights to the machine-wide
+        'key gets the defaults all the same
+        Try
+            Dim regkey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE", True)
+            regkey.CreateSubKey("wat").Close()
+            regkey.Close()
+        Catch xe As Exception
+        End Try
 
         ScreenSize = True
         LogScreen = True
@@ -126,12 +133,15 @@ Module AppSettings
     Public Sub SaveSettings()
         Dim WriteReg As RegistryKey
 
-        'Write to the registry
-        WriteReg = Registry.LocalMachine.OpenSubKey("Software\wat", True)
-        WriteReg.SetValue("scrnsize", ScreenSize)
-        WriteReg.SetValue("logscrn", LogScreen)
-        WriteReg.SetValue("confirm", ConfirmDelete)
-        WriteReg.Close()
+        'Write to the registry; without rights to it the settings hold for this run only
+        Try
+            WriteReg = Registry.LocalMachine.OpenSubKey("Software\wat", True)
+            WriteReg.SetValue("scrnsize", ScreenSize)
+            WriteReg.SetValue("logscrn", LogScreen)
+            WriteReg.SetValue("confirm", ConfirmDelete)
+            WriteReg.Close()
+        Catch xe As Exception
+        End Try
     End Sub
 
     'Reads in registry values

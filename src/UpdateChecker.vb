@@ -55,19 +55,22 @@ Friend Class UpdateChecker
             ' Each line is expected as "name = value", and the part after " = " is used. For
             ' example, "ver = 4.2" gives "4.2".
             srch = Split(ServVer, " = ")
-            Dim ServVer2 As String
-            ServVer2 = srch(1)
+            Dim ServVer2 As String = Nothing
+            ' An empty file, or a first line without " = ", holds no version.
+            If UBound(srch) > 0 Then ServVer2 = srch(1)
 
             ' This compares text character by character, so version strings need the same number
             ' of digits in each part to order correctly.
-            If ServVer2 > GoVer Then
+            If ServVer2 Is Nothing Then
+                MsgBox("Could Not Retrieve Update File", MsgBoxStyle.Exclamation, "Error")
+            ElseIf ServVer2 > GoVer Then
                 Dim Response As Integer
                 Response = MessageBox.Show("Update Available. Go to website?", "Update", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
                 If Response = MsgBoxResult.Yes Then
 
                     srch = Split(ServWeb, " = ")
                     ' Only http or https links from the file are opened.
-                    If srch(1).StartsWith("http://", StringComparison.OrdinalIgnoreCase) OrElse srch(1).StartsWith("https://", StringComparison.OrdinalIgnoreCase) Then
+                    If UBound(srch) > 0 AndAlso (srch(1).StartsWith("http://", StringComparison.OrdinalIgnoreCase) OrElse srch(1).StartsWith("https://", StringComparison.OrdinalIgnoreCase)) Then
                         OpenTarget(srch(1))
                     End If
                 End If

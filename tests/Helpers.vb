@@ -138,11 +138,19 @@ Friend Module Helpers
 
     ''' <summary>
     ''' Starts wat4.exe under mono with these arguments; where keys are given, types them into its
-    ''' window (xdotool: a click on its margin, then the keys) each second until it exits. Returns the
-    ''' exit code.
+    ''' window (xdotool: a click on its margin, then the keys) each second until it exits. Without
+    ''' rights, it runs as a user without administrator rights: with no root powers (setpriv) and a
+    ''' registry folder it may not write. Returns the exit code.
     ''' </summary>
-    Function RunProgram(ByVal arguments As String, Optional ByVal keys As String = Nothing) As Integer
-        Dim program = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "wat4.exe") & """ " & arguments) With {.UseShellExecute = False})
+    Function RunProgram(ByVal arguments As String, Optional ByVal keys As String = Nothing, Optional ByVal withoutRights As Boolean = False) As Integer
+        Dim start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "wat4.exe") & """ " & arguments) With {.UseShellExecute = False}
+        If withoutRights Then
+            start.EnvironmentVariables("MONO_REGISTRY_PATH") = NewFolder()
+            Process.Start("chmod", "555 " & start.EnvironmentVariables("MONO_REGISTRY_PATH")).WaitForExit()
+            start.Arguments = "--bounding-set=-all mono " & start.Arguments
+            start.FileName = "setpriv"
+        End If
+        Dim program = Process.Start(start)
         For waited = 1 To 60
             If program.WaitForExit(1000) Then Return program.ExitCode
             If keys IsNot Nothing Then

@@ -10,6 +10,7 @@ Public Class MainWindowTests
         Assert.Equal(0, RunProgram("", "alt+f x"))
         LoadSettings()
         Assert.True(ScreenSize And LogScreen And ConfirmDelete)
+        Assert.Equal(0, RunProgram("", "alt+f x", withoutRights:=True))
     End Sub
 
     <Fact>
@@ -178,6 +179,8 @@ Public Class MainWindowTests
             Assert.Equal("http://www.softwarehouse.example/new", handed)
             File.WriteAllText(versionFile, "ver = 4.0.0" & vbLf & "web = http://www.softwarehouse.example/new" & vbLf)
             Assert.Equal({"Update: No Update Available"}, Answering(DialogResult.OK, Sub() window.UpdateMenuItem.PerformClick()))
+            File.WriteAllText(versionFile, "")
+            Assert.Equal({"Error: Could Not Retrieve Update File"}, Answering(DialogResult.OK, Sub() window.UpdateMenuItem.PerformClick()))
         Finally
             server.Kill()
             server.WaitForExit()

@@ -59,8 +59,8 @@ Module AppSettings
     End Sub
 
     'File wiping functionality, prints W characters to file(overwrites original data)
-    Public Function WipeFile(ByVal nameofile As String, ByVal frm As ProgressBar, ByVal sbr As StatusBar)
-        Dim wiper2 As String
+    Public Function WipeFile(ByVal nameofile As String, ByVal prg As ProgressBar, ByVal sbr As StatusBar)
+        Dim block As String
         'Get the next available file handle
         Dim wiper As Integer = FreeFile()
         Dim fsize As Object = FileLen(nameofile)
@@ -78,15 +78,15 @@ Module AppSettings
 
         Dim v As Object
         For v = 1 To i
-            wiper2 = wiper2 & "W"
+            block = block & "W"
         Next
-        s = wiper2
+        s = block
         'Get the number of blocks and round up
         fsize = System.Math.Ceiling(fsize / i)
         sbr.Text = "Deleting file " & nameofile
         'Set the maximum value of the loop to the fsize
-        frm.Maximum = fsize
-        frm.Value = 1
+        prg.Maximum = fsize
+        prg.Value = 1
         'Remove read-only attribute so we can write to the file
         File.SetAttributes(nameofile, FileAttributes.Normal)
         'Open the file to use the file handle to alter its contents
@@ -94,13 +94,13 @@ Module AppSettings
         Try
             For v = 1 To fsize
                 Print(wiper, s)
-                frm.Value = v
+                prg.Value = v
             Next
         Finally
             'Give back the file handle
             FileClose(wiper)
         End Try
-        frm.Value = 0
+        prg.Value = 0
         WipeFile = "Ready"
     End Function
 

@@ -27,8 +27,8 @@ Friend Class UpdateChecker
                 intRead = intRead - Size
             End While
 
-            Dim pathYODA As String = Application.StartupPath + "\ver.tmp"
-            fs = New FileStream(pathYODA, FileMode.OpenOrCreate, FileAccess.Write)
+            Dim strFilePath As String = Application.StartupPath + "\ver.tmp"
+            fs = New FileStream(strFilePath, FileMode.OpenOrCreate, FileAccess.Write)
             fs.Write(Buffer, 0, TD)
 
             Strm.Close()

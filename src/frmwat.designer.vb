@@ -22,13 +22,13 @@ Partial Class frmwat
     Friend WithEvents RecycleButton As System.Windows.Forms.Button
     Friend WithEvents MainMenu As System.Windows.Forms.MainMenu
     Friend WithEvents UpdateMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItemFour As System.Windows.Forms.MenuItem
+    Friend WithEvents FileSeparatorMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents ExitMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents HelpMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents IndexMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents WebMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents AboutMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItemOne As System.Windows.Forms.MenuItem
+    Friend WithEvents FileMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents DirectoryButton As System.Windows.Forms.Button
     Friend WithEvents DeleteFileMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents FolderMenuItem As System.Windows.Forms.MenuItem
@@ -49,10 +49,10 @@ Partial Class frmwat
         Me.OptionsGroupBox = New System.Windows.Forms.GroupBox
         Me.RecycleButton = New System.Windows.Forms.Button
         Me.MainMenu = New System.Windows.Forms.MainMenu
-        Me.MenuItemOne = New System.Windows.Forms.MenuItem
+        Me.FileMenuItem = New System.Windows.Forms.MenuItem
         Me.DeleteFileMenuItem = New System.Windows.Forms.MenuItem
         Me.FolderMenuItem = New System.Windows.Forms.MenuItem
-        Me.MenuItemFour = New System.Windows.Forms.MenuItem
+        Me.FileSeparatorMenuItem = New System.Windows.Forms.MenuItem
         Me.ExitMenuItem = New System.Windows.Forms.MenuItem
         Me.ExtraMenuItem = New System.Windows.Forms.MenuItem
         Me.UpdateMenuItem = New System.Windows.Forms.MenuItem
@@ -133,13 +133,13 @@ Partial Class frmwat
         '
         'MainMenu
         '
-        Me.MainMenu.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItemOne, Me.ExtraMenuItem, Me.HelpMenuItem})
+        Me.MainMenu.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.FileMenuItem, Me.ExtraMenuItem, Me.HelpMenuItem})
         '
-        'MenuItemOne
+        'FileMenuItem
         '
-        Me.MenuItemOne.Index = 0
-        Me.MenuItemOne.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.DeleteFileMenuItem, Me.FolderMenuItem, Me.MenuItemFour, Me.ExitMenuItem})
-        Me.MenuItemOne.Text = "&File"
+        Me.FileMenuItem.Index = 0
+        Me.FileMenuItem.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.DeleteFileMenuItem, Me.FolderMenuItem, Me.FileSeparatorMenuItem, Me.ExitMenuItem})
+        Me.FileMenuItem.Text = "&File"
         '
         'DeleteFileMenuItem
         '
@@ -151,10 +151,10 @@ Partial Class frmwat
         Me.FolderMenuItem.Index = 1
         Me.FolderMenuItem.Text = "Delete f&older"
         '
-        'MenuItemFour
+        'FileSeparatorMenuItem
         '
-        Me.MenuItemFour.Index = 2
-        Me.MenuItemFour.Text = "-"
+        Me.FileSeparatorMenuItem.Index = 2
+        Me.FileSeparatorMenuItem.Text = "-"
         '
         'ExitMenuItem
         '

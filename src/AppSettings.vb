@@ -64,7 +64,6 @@ Module AppSettings
         'Get the next available file handle
         Dim wiper As Integer = FreeFile()
         Dim fsize As Object = FileLen(nameofile)
-        Dim s As String
         Dim i As Integer
         'An empty file holds nothing to overwrite
         If fsize = 0 Then Return "Ready"
@@ -80,7 +79,6 @@ Module AppSettings
         For v = 1 To i
             block = block & "W"
         Next
-        s = block
         'Get the number of blocks and round up
         fsize = System.Math.Ceiling(fsize / i)
         sbr.Text = "Deleting file " & nameofile
@@ -93,7 +91,7 @@ Module AppSettings
         FileOpen(wiper, nameofile, OpenMode.Output, , )
         Try
             For v = 1 To fsize
-                Print(wiper, s)
+                Print(wiper, block)
                 prg.Value = v
             Next
         Finally

@@ -64,9 +64,9 @@ Friend Class UpdateChecker
             If ServVer2 Is Nothing Then
                 MsgBox("Could Not Retrieve Update File", MsgBoxStyle.Exclamation, "Error")
             ElseIf ServVer2 > GoVer Then
-                Dim Response As Integer
+                Dim Response As DialogResult
                 Response = MessageBox.Show("Update Available. Go to website?", "Update", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
-                If Response = MsgBoxResult.Yes Then
+                If Response = DialogResult.Yes Then
 
                     srch = Split(ServWeb, " = ")
                     ' Only http or https links from the file are opened.
@@ -75,7 +75,7 @@ Friend Class UpdateChecker
                     End If
                 End If
             Else
-                MsgBox("No Update Available", 64, "Update")
+                MsgBox("No Update Available", MsgBoxStyle.Information, "Update")
             End If
             ' The file is removed after every read, so the next check only sees what that check
             ' downloads.

@@ -178,17 +178,14 @@ Partial Public Class frmwat
 
     Private Sub RecycleButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RecycleButton.Click
         Dim winhand As Integer = Me.Handle.ToInt32()
-        Dim lngval As Short
-        Dim strval As String = ""
         ' The window handle owns any shell dialog, and NoConfirmation asks the shell to skip its
         ' confirmation prompt.
-        lngval = CShort(EmptyRecycleBinA(winhand, strval, NoConfirmation))
+        EmptyRecycleBinA(winhand, "", NoConfirmation)
 
         MsgBox("Emptied Recycle Bin", MsgBoxStyle.Information, "Success")
     End Sub
 
     Private Sub OptionsButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionsButton.Click
-        Dim trueval As Boolean = True
         Dim myform As frmoptions
         myform = New frmoptions
         myform.Owner = Me
@@ -196,7 +193,7 @@ Partial Public Class frmwat
         ' The checkmark is set opposite to the setting because PerformClick toggles it; for
         ' example, True leaves it unchecked and the click then shows the buttons and checks it
         ' again.
-        If ScreenSize = trueval Then
+        If ScreenSize = True Then
             ShowButtonMenuItem.Checked = False
         End If
         If ScreenSize = False Then
@@ -243,11 +240,9 @@ Partial Public Class frmwat
     End Sub
 
     Private Sub ShowButtonMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowButtonMenuItem.Click
-        Dim ismnuchecked As Boolean = True
-
         ' Layout, checkmark and ScreenSize change together so they always agree; the value reaches
         ' the registry only when SaveSettings runs.
-        If ShowButtonMenuItem.Checked = ismnuchecked Then
+        If ShowButtonMenuItem.Checked = True Then
             hidebuttons()
             ShowButtonMenuItem.Checked = False
             ScreenSize = False

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The rules the delete jobs and the settings rest on.
+''' The rules that deleting and the settings rest on.
 ''' </summary>
 Public Class AppSettingsTests
     <Fact>

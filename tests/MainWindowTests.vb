@@ -1,7 +1,7 @@
 Imports System.Linq
 
 ''' <summary>
-''' One test a job, through frmwat's own buttons, menu items and handlers.
+''' What a user does with the program, through frmwat's own buttons, menu items and handlers.
 ''' </summary>
 Public Class MainWindowTests
     <Fact>
